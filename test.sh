@@ -1,0 +1,8 @@
+#!/bin/sh
+# Baut Programm und Tests und führt die Tests unter Mono und Xvfb aus.
+set -e
+cd "$(dirname "$0")"
+dotnet build tests/Tests.vbproj -c Release -nologo -v q
+cd tests/bin/Release
+export LANG=de_AT.UTF-8 MONO_IOMAP=all
+xvfb-run -a -s "-screen 0 1600x1000x24" mono xunit.console.exe Tests.dll
