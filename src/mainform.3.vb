@@ -332,7 +332,7 @@ Partial Public Class mainform
     ''' Database selects run before the field loaders. AddAutoCompletePersonSearch reads
     ''' adm_personen_liste, so it must stay after whatever fills that list.
     ''' </summary>
-    Private Sub Form1_Load(sender As Object, e As EventArgs)
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'load data from database
         SelectAlleVeranstaltung()

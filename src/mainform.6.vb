@@ -51,7 +51,6 @@ Partial Public Class mainform
         adm_active_veranstaltung_id.Text = v_id
         adm_active_veranstaltung_name.Text = v_name
         adm_active_veranstaltung_ort.Text = v_ort
-        adm_active_veranstaltung_datum.Text = v_datum
         adm_active_veranstaltung_zusatz.Text = v_zusatz
         adm_active_veranstaltung_veranstalter.Text = v_veranstalter
         adm_active_veranstaltung_tunierleiter.Text = v_tunierleiter
@@ -62,9 +61,11 @@ Partial Public Class mainform
         va_id.Text = v_id
         va_name.Text = v_name
         va_ort.Text = v_ort
-        If v_datum <> "" Then
-            va_datum.Text = v_datum
+        If IsDate(v_datum) Then
+            va_datum.Value = CDate(v_datum)
         End If
+        'EditVeranstaltungAbort gibt diesen Text an va_datum zurück, darum in dessen eigenem Format
+        adm_active_veranstaltung_datum.Text = va_datum.Text
         va_zusatz.Text = v_zusatz
         va_veranstalter.Text = v_veranstalter
         va_tunierleiter.Text = v_tunierleiter

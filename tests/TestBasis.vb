@@ -61,9 +61,30 @@ Public MustInherit Class TestBasis
         Return String.Join(" | ", texte.Where(Function(t) t IsNot Nothing))
     End Function
 
-    ''' <summary>Klick auf ein Steuerelement, wie ihn die Maus auslöst (auch für Bilder und Labels).</summary>
+    ''' <summary>Löst ein Ereignis eines Steuerelements aus, wie es Maus oder Tastatur tun (OnClick, OnMouseHover, ...).</summary>
+    Protected Shared Sub Ereignis(c As Control, methode As String, Optional e As EventArgs = Nothing)
+        Dim m = c.GetType.GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).First(Function(mi) mi.Name = methode AndAlso mi.GetParameters.Length = 1)
+        m.Invoke(c, {If(e, EventArgs.Empty)})
+    End Sub
+
     Protected Shared Sub Klick(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Ereignis(c, "OnClick")
+    End Sub
+
+    ''' <summary>Startet das Hauptfenster auf einer vom Wizard angelegten Datenbank, mit reports/ neben der exe.</summary>
+    Protected Function Hauptfenster() As mainform
+        WizardDatenbank()
+        Directory.CreateDirectory(Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "reports"))
+        Dim m As New mainform
+        m.Show()
+        Application.DoEvents()
+        Return m
+    End Function
+
+    ''' <summary>Doppelklick auf eine Zeile des Teilnehmer-Grids, wie ihn der Benutzer macht.</summary>
+    Protected Shared Sub TeilnehmerDoppelklick(m As mainform, zeile As Integer)
+        m.teilnehmer_datagrid.CurrentCell = m.teilnehmer_datagrid.Rows(zeile).Cells(1)
+        Ereignis(m.teilnehmer_datagrid, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(1, zeile))
     End Sub
 
     Protected Shared Sub Warte(bis As Func(Of Boolean), Optional sekunden As Integer = 60)
