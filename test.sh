@@ -5,4 +5,4 @@ cd "$(dirname "$0")"
 dotnet build tests/Tests.vbproj -c Release -nologo -v q
 cd tests/bin/Release
 export LANG=de_AT.UTF-8 MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1600x1000x24" mono xunit.console.exe Tests.dll
+xvfb-run -a -s "-screen 0 1600x1000x24" mono xunit.console.exe $PWD/Tests.dll -noappdomain
