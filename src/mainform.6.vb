@@ -395,7 +395,7 @@ Partial Public Class mainform
         p_bezahlt_datum = "-"
         p_bezahlt_summe = "-"
         If p_bezahlt = 1 Then
-            p_bezahlt_datum = person_bezahltam.Value
+            p_bezahlt_datum = person_bezahltam.Text
             p_bezahlt_summe = If(person_bezahltsumme.Text = "", "-", person_bezahltsumme.Text)
         End If
         p_email = If(person_email.Text = "", "-", person_email.Text)
