@@ -312,6 +312,8 @@ Partial Class mainform
         Me.btn_dashboard.Controls.AddRange(New Control() {Me.Label1})
         Me.Panel2.Controls.AddRange(New Control() {Me.pagename, Me.btn_dashboard, Me.btn_auswertung, Me.btn_veranstaltung, Me.btn_teilnehmer, Me.btn_einstellungen, Me.btn1_on, Me.btn2_on, Me.btn3_on, Me.btn4_on, Me.btn5_on, Me.dashboard_search, Me.dash_search_picbox, Me.btn_help, Me.btn_update, Me.btn_admin, Me.btn_close})
         Me.Controls.AddRange(New Control() {Me.Panel2, Me.main_tabcontrol})
+        'Unter Mono löst ein Doppelklick im Grid nur CellDoubleClick aus, nicht CellContentDoubleClick.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler Me.teilnehmer_datagrid.CellDoubleClick, AddressOf Me.teilnehmer_datagrid_CellContentDoubleClick
         Me.ClientSize = New Size(1400, 790)
         Me.Name = "mainform"
         Me.StartPosition = FormStartPosition.CenterScreen

@@ -84,7 +84,7 @@ Public MustInherit Class TestBasis
     ''' <summary>Doppelklick auf eine Zeile des Teilnehmer-Grids, wie ihn der Benutzer macht.</summary>
     Protected Shared Sub TeilnehmerDoppelklick(m As mainform, zeile As Integer)
         m.teilnehmer_datagrid.CurrentCell = m.teilnehmer_datagrid.Rows(zeile).Cells(1)
-        Ereignis(m.teilnehmer_datagrid, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(1, zeile))
+        Ereignis(m.teilnehmer_datagrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, zeile))
     End Sub
 
     Protected Shared Sub Warte(bis As Func(Of Boolean), Optional sekunden As Integer = 60)
