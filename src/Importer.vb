@@ -172,21 +172,27 @@ Public Class importer
             If vorname.ToString = "" Then
               MsgBox("Error: Datencheck - Vorname darf nicht leer sein. Überprüfe das Excel File.")
               Me.Close()
+              Exit Sub
             ElseIf nachname.ToString = "" Then
               MsgBox("Error: Datencheck - Nachname darf nicht leer sein. Überprüfe das Excel File.")
               Me.Close()
+              Exit Sub
             ElseIf verein.ToString = "" Then
               MsgBox("Error: Datencheck - Verein darf nicht leer sein. Überprüfe das Excel File.")
               Me.Close()
+              Exit Sub
             ElseIf bundesland.ToString = "" Then
               MsgBox("Error: Datencheck - Bundesland darf nicht leer sein. Überprüfe das Excel File.")
               Me.Close()
+              Exit Sub
             ElseIf bogenklasse.ToString = "" Then
               MsgBox("Error: Datencheck - Bogenklasse darf nicht leer sein. Überprüfe das Excel File.")
               Me.Close()
+              Exit Sub
             ElseIf altersklasse.ToString = "" Then
               MsgBox("Error: Datencheck - Altersklasse darf nicht leer sein. Überprüfe das Excel File.")
               Me.Close()
+              Exit Sub
             End If
             Threading.Thread.Sleep(100)
 
@@ -497,9 +503,9 @@ Public Class importer
               Dim gast As String = itms(9)
               Dim aktiv As String = itms(10)
               Dim bezahlt_datum = "-"
-              Dim bezahlt As String = itms(11)
-              Dim bezahlt_summe As String = itms(12)
-              Dim email As String = itms(13)
+              Dim bezahlt As String = itms(12)
+              Dim bezahlt_summe As String = itms(13)
+              Dim email As String = itms(14)
               Dim mobile As String = CStr(0)
               Dim twenty As String = CStr(0)
               Dim eighteen As String = CStr(0)
