@@ -409,10 +409,10 @@ Partial Public Class mainform
     Private Sub report_auswertungliste_DoubleClick(sender As Object, e As EventArgs) Handles report_auswertungliste.DoubleClick
         Dim path As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
         report_fileurltxt.Clear()
-        ' The file path is the program folder plus "\reports\" plus the list entry text. For
-        ' example, entry "a.html" gives "<programfolder>\reports\a.html". If nothing is selected,
-        ' SelectedItem is Nothing and ToString fails.
-        report_fileurltxt.Text = path & "\reports\" & report_auswertungliste.SelectedItem.ToString
+        ' The file path is the program folder plus "\reports\" plus the entry's file name (Mono's
+        ' FileInfo.ToString gives the full path). For example, entry "a.html" gives
+        ' "<programfolder>\reports\a.html". If nothing is selected, SelectedItem is Nothing and this fails.
+        report_fileurltxt.Text = path & "\reports\" & report_auswertungliste.SelectedItem.Name
         ' The path is placed in the text box before the load call.
         ReportLoadAnzeige()
     End Sub
