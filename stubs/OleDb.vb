@@ -8,18 +8,17 @@ Imports ExcelDataReader
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
 
-        Public ReadOnly Property ConnectionString As String
+        Private ReadOnly connectionString As String
 
         Public Sub New(connectionString As String)
-            Me.ConnectionString = connectionString
+            Me.connectionString = connectionString
         End Sub
 
         ''' <summary>Pfad der Arbeitsmappe aus "Data Source=...;"</summary>
         Friend ReadOnly Property DataSource As String
             Get
-                For Each teil In ConnectionString.Split(";"c)
+                For Each teil In connectionString.Split(";"c)
                     Dim paar = teil.Split({"="c}, 2)
                     If paar.Length = 2 AndAlso paar(0).Trim.Equals("Data Source", StringComparison.OrdinalIgnoreCase) Then
                         Return paar(1).Trim
@@ -30,9 +29,6 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
