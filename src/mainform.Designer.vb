@@ -2,21 +2,22 @@ Partial Class mainform
     Inherits System.Windows.Forms.Form
 
     'Erforderlich für den Windows Form-Designer: legt die Steuerelemente an, die der Code verwendet.
+    'Die Beschriftung eines Bild-Buttons ist ein gesperrtes Label im Bild: ein Klick darauf geht an das Bild.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.Panel2 = New Panel With {.Size = New Size(200, 790), .Dock = DockStyle.Left, .BackgroundImage = My.Resources.menu_bg}
         Me.pagename = New Label With {.Location = New Point(10, 15), .AutoSize = True, .Text = "Dashboard", .Font = New Font("Microsoft Sans Serif", 14.0!, FontStyle.Bold), .ForeColor = Color.White, .BackColor = Color.Transparent}
         Me.btn_dashboard = New PictureBox With {.Location = New Point(0, 60), .Size = New Size(200, 30), .Image = My.Resources.menu_dashboard_on, .Cursor = Cursors.Hand}
-        Me.Label1 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Dashboard", .BackColor = Color.Transparent, .ForeColor = Color.White}
+        Me.Label1 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Dashboard", .BackColor = Color.Transparent, .ForeColor = Color.White, .Enabled = False}
         Me.btn_auswertung = New PictureBox With {.Location = New Point(0, 100), .Size = New Size(200, 30), .Image = My.Resources.menu_auswertung, .Cursor = Cursors.Hand}
-        Me.Label2 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Auswertung", .BackColor = Color.Transparent, .ForeColor = Color.White}
+        Me.Label2 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Auswertung", .BackColor = Color.Transparent, .ForeColor = Color.White, .Enabled = False}
         Me.btn_veranstaltung = New PictureBox With {.Location = New Point(0, 140), .Size = New Size(200, 30), .Image = My.Resources.menu_veranstaltung, .Cursor = Cursors.Hand}
-        Me.Label3 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Veranstaltung", .BackColor = Color.Transparent, .ForeColor = Color.White}
+        Me.Label3 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Veranstaltung", .BackColor = Color.Transparent, .ForeColor = Color.White, .Enabled = False}
         Me.btn_teilnehmer = New PictureBox With {.Location = New Point(0, 180), .Size = New Size(200, 30), .Image = My.Resources.menu_teilnehmer, .Cursor = Cursors.Hand}
-        Me.Label4 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Teilnehmer", .BackColor = Color.Transparent, .ForeColor = Color.White}
+        Me.Label4 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Teilnehmer", .BackColor = Color.Transparent, .ForeColor = Color.White, .Enabled = False}
         Me.btn_einstellungen = New PictureBox With {.Location = New Point(0, 220), .Size = New Size(200, 30), .Image = My.Resources.menu_einstellungen, .Cursor = Cursors.Hand}
-        Me.Label5 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Einstellungen", .BackColor = Color.Transparent, .ForeColor = Color.White}
+        Me.Label5 = New Label With {.Location = New Point(10, 8), .AutoSize = True, .Text = "Einstellungen", .BackColor = Color.Transparent, .ForeColor = Color.White, .Enabled = False}
         Me.btn1_on = New Label With {.Location = New Point(170, 415), .AutoSize = True, .Text = "1", .Visible = False}
         Me.btn2_on = New Label With {.Location = New Point(170, 430), .AutoSize = True, .Text = "0", .Visible = False}
         Me.btn3_on = New Label With {.Location = New Point(170, 445), .AutoSize = True, .Text = "0", .Visible = False}
@@ -24,7 +25,7 @@ Partial Class mainform
         Me.btn5_on = New Label With {.Location = New Point(170, 475), .AutoSize = True, .Text = "0", .Visible = False}
         Me.dashboard_search = New TextBox With {.Location = New Point(10, 280), .Size = New Size(140, 20), .Text = "Personen suche...", .AutoCompleteMode = AutoCompleteMode.SuggestAppend, .AutoCompleteSource = AutoCompleteSource.CustomSource}
         Me.dash_search_picbox = New PictureBox With {.Location = New Point(155, 278), .Size = New Size(38, 24), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label6 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Los", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label6 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Los", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.btn_help = New Label With {.Location = New Point(10, 690), .AutoSize = True, .Text = "Hilfe", .ForeColor = Color.White, .BackColor = Color.Transparent, .Cursor = Cursors.Hand}
         Me.btn_update = New Label With {.Location = New Point(10, 712), .AutoSize = True, .Text = "Update", .ForeColor = Color.White, .BackColor = Color.Transparent, .Cursor = Cursors.Hand}
         Me.btn_admin = New Label With {.Location = New Point(10, 734), .AutoSize = True, .Text = "Admin", .ForeColor = Color.White, .BackColor = Color.Transparent, .Cursor = Cursors.Hand}
@@ -57,16 +58,16 @@ Partial Class mainform
         Me.dahsboard_personen_liste = New ListBox With {.Location = New Point(700, 40), .Size = New Size(300, 120)}
         Me.Label14 = New Label With {.Location = New Point(15, 175), .AutoSize = True, .Text = "Skillboard", .Font = New Font("Microsoft Sans Serif", 12.0!, FontStyle.Bold)}
         Me.dahsboard_skillboard_refresh = New PictureBox With {.Location = New Point(980, 168), .Size = New Size(90, 28), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label15 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label15 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.dashboard_skillboard_save = New PictureBox With {.Location = New Point(1080, 168), .Size = New Size(90, 28), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label16 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label16 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.skillboard = New DataGridView With {.Location = New Point(15, 205), .Size = New Size(1160, 560), .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
         Me.skillboard_initiator_value = New Label With {.Location = New Point(15, 770), .AutoSize = True, .Text = "0", .Visible = False}
         Me.dash_vornachname_personsearch_liste = New ListBox With {.Location = New Point(1020, 40), .Size = New Size(150, 120), .Visible = False}
         Me.Label17 = New Label With {.Location = New Point(15, 15), .AutoSize = True, .Text = "Auswertungen", .Font = New Font("Microsoft Sans Serif", 12.0!, FontStyle.Bold)}
         Me.report_auswertungliste = New ListBox With {.Location = New Point(15, 45), .Size = New Size(300, 400), .DisplayMember = "Name"}
         Me.report_auswertung_gesamt = New PictureBox With {.Location = New Point(15, 460), .Size = New Size(140, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label18 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Gesamtauswertung", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label18 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Gesamtauswertung", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.report_bogenalterklassen_liste = New ListBox With {.Location = New Point(15, 520), .Size = New Size(300, 100), .Visible = False}
         Me.report_fileurltxt = New TextBox With {.Location = New Point(330, 15), .Size = New Size(620, 20), .ReadOnly = True}
         Me.report_btn_print = New Button With {.Location = New Point(960, 13), .Size = New Size(68, 24), .Text = "Drucken", .Visible = False}
@@ -77,18 +78,18 @@ Partial Class mainform
         Me.report_webbrowser.Size = New Size(850, 720)
         Me.va_menupanel = New Panel With {.Location = New Point(15, 15), .Size = New Size(305, 110)}
         Me.va_btn_neuestunier = New PictureBox With {.Location = New Point(5, 5), .Size = New Size(140, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label19 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neues Turnier", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label19 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neues Turnier", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_tunierbearbeiten = New PictureBox With {.Location = New Point(155, 5), .Size = New Size(140, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label20 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Bearbeiten", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label20 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Bearbeiten", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_choosetunier = New PictureBox With {.Location = New Point(5, 55), .Size = New Size(140, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label21 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Turnier wählen", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label21 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Turnier wählen", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_tunierbackup = New PictureBox With {.Location = New Point(155, 55), .Size = New Size(140, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label22 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Backup", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label22 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Backup", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_tuniereditpanel = New Panel With {.Location = New Point(15, 15), .Size = New Size(305, 110), .Visible = False}
         Me.btn_tuniersave = New PictureBox With {.Location = New Point(5, 5), .Size = New Size(140, 40), .BackColor = Color.SeaGreen, .Cursor = Cursors.Hand}
-        Me.Label23 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label23 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.btn_tunierabort = New PictureBox With {.Location = New Point(155, 5), .Size = New Size(140, 40), .BackColor = Color.IndianRed, .Cursor = Cursors.Hand}
-        Me.Label24 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Abbrechen", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label24 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Abbrechen", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_editmenupanel = New Panel With {.Location = New Point(15, 130), .Size = New Size(305, 50), .Visible = False}
         Me.va_btn_savetunier = New PictureBox With {.Location = New Point(5, 5), .Size = New Size(40, 40)}
         Me.va_btn_abort = New PictureBox With {.Location = New Point(55, 5), .Size = New Size(40, 40)}
@@ -115,13 +116,13 @@ Partial Class mainform
         Me.Label33 = New Label With {.Location = New Point(8, 6), .AutoSize = True, .Text = "Länder", .Font = New Font("Microsoft Sans Serif", 12.0!, FontStyle.Bold)}
         Me.va_laenderliste = New ListBox With {.Location = New Point(8, 32), .Size = New Size(240, 300)}
         Me.va_btn_addland = New PictureBox With {.Location = New Point(258, 32), .Size = New Size(90, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label34 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label34 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.btn_refresh_laender = New PictureBox With {.Location = New Point(258, 80), .Size = New Size(90, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label35 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label35 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_savelaender = New PictureBox With {.Location = New Point(258, 128), .Size = New Size(90, 40), .BackColor = Color.SeaGreen, .Cursor = Cursors.Hand, .Visible = False}
-        Me.Label36 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label36 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_deletelaender = New PictureBox With {.Location = New Point(258, 176), .Size = New Size(90, 40), .BackColor = Color.IndianRed, .Cursor = Cursors.Hand, .Visible = False}
-        Me.Label37 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Löschen", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label37 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Löschen", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_laender_colorpanel = New Panel With {.Location = New Point(253, 226), .Size = New Size(120, 64), .BackColor = Color.LightGreen, .Visible = False}
         Me.va_btn_laenderaddsave = New PictureBox With {.Location = New Point(5, 5), .Size = New Size(52, 36), .BackColor = Color.SeaGreen, .Cursor = Cursors.Hand, .Visible = False}
         Me.va_btn_laenderaddabort = New PictureBox With {.Location = New Point(63, 5), .Size = New Size(52, 36), .BackColor = Color.IndianRed, .Cursor = Cursors.Hand, .Visible = False}
@@ -134,13 +135,13 @@ Partial Class mainform
         Me.Label39 = New Label With {.Location = New Point(8, 6), .AutoSize = True, .Text = "Bogenklassen", .Font = New Font("Microsoft Sans Serif", 12.0!, FontStyle.Bold)}
         Me.va_bogenklassenliste = New ListBox With {.Location = New Point(8, 32), .Size = New Size(240, 300)}
         Me.va_btn_addbogenklasse = New PictureBox With {.Location = New Point(258, 32), .Size = New Size(90, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label40 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label40 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.btn_refresh_bogenklassen = New PictureBox With {.Location = New Point(258, 80), .Size = New Size(90, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label41 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label41 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_savebogenklassen = New PictureBox With {.Location = New Point(258, 128), .Size = New Size(90, 40), .BackColor = Color.SeaGreen, .Cursor = Cursors.Hand, .Visible = False}
-        Me.Label42 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label42 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_deletebogenklassen = New PictureBox With {.Location = New Point(258, 176), .Size = New Size(90, 40), .BackColor = Color.IndianRed, .Cursor = Cursors.Hand, .Visible = False}
-        Me.Label43 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Löschen", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label43 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Löschen", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_bogenklasse_colorpanel = New Panel With {.Location = New Point(253, 226), .Size = New Size(120, 64), .BackColor = Color.LightGreen, .Visible = False}
         Me.va_btn_bogenklasseaddsave = New PictureBox With {.Location = New Point(5, 5), .Size = New Size(52, 36), .BackColor = Color.SeaGreen, .Cursor = Cursors.Hand, .Visible = False}
         Me.va_btn_bogenklasseaddabort = New PictureBox With {.Location = New Point(63, 5), .Size = New Size(52, 36), .BackColor = Color.IndianRed, .Cursor = Cursors.Hand, .Visible = False}
@@ -151,13 +152,13 @@ Partial Class mainform
         Me.Label45 = New Label With {.Location = New Point(8, 6), .AutoSize = True, .Text = "Altersklassen", .Font = New Font("Microsoft Sans Serif", 12.0!, FontStyle.Bold)}
         Me.va_altersklassenliste = New ListBox With {.Location = New Point(8, 32), .Size = New Size(240, 300)}
         Me.va_btn_addaltersklasse = New PictureBox With {.Location = New Point(258, 32), .Size = New Size(90, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label46 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label46 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.btn_refresh_altersklassen = New PictureBox With {.Location = New Point(258, 80), .Size = New Size(90, 40), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label47 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label47 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_savealtersklassen = New PictureBox With {.Location = New Point(258, 128), .Size = New Size(90, 40), .BackColor = Color.SeaGreen, .Cursor = Cursors.Hand, .Visible = False}
-        Me.Label48 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label48 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Speichern", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_btn_deletealtersklassen = New PictureBox With {.Location = New Point(258, 176), .Size = New Size(90, 40), .BackColor = Color.IndianRed, .Cursor = Cursors.Hand, .Visible = False}
-        Me.Label49 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Löschen", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label49 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Löschen", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.va_altersklasse_colorpanel = New Panel With {.Location = New Point(253, 226), .Size = New Size(120, 64), .BackColor = Color.LightGreen, .Visible = False}
         Me.va_btn_altersklasseaddsave = New PictureBox With {.Location = New Point(5, 5), .Size = New Size(52, 36), .BackColor = Color.SeaGreen, .Cursor = Cursors.Hand, .Visible = False}
         Me.va_btn_altersklasseaddabort = New PictureBox With {.Location = New Point(63, 5), .Size = New Size(52, 36), .BackColor = Color.IndianRed, .Cursor = Cursors.Hand, .Visible = False}
@@ -192,13 +193,13 @@ Partial Class mainform
         Me.teilnehmer_verwaltungspanel = New Panel With {.Location = New Point(334, 15), .Size = New Size(850, 481), .BorderStyle = BorderStyle.FixedSingle}
         Me.Label57 = New Label With {.Location = New Point(9, 7), .AutoSize = True, .Text = "Teilnehmerliste", .Font = New Font("Microsoft Sans Serif", 9.75!, FontStyle.Bold)}
         Me.teilnehmer_datagridrefresh = New PictureBox With {.Location = New Point(749, 2), .Size = New Size(90, 22), .BackColor = Color.SteelBlue, .Cursor = Cursors.Hand}
-        Me.Label58 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label58 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Neu laden", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.teilnehmer_datagrid = New DataGridView With {.Location = New Point(9, 27), .Size = New Size(830, 444), .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
         Me.teilnehmer_bearbeitenpanel = New Panel With {.Location = New Point(334, 15), .Size = New Size(850, 312), .BorderStyle = BorderStyle.FixedSingle, .Visible = False}
         Me.teilnehmer_bearbeitungsmode_colorpanel = New Panel With {.Location = New Point(0, 0), .Size = New Size(848, 28), .BackColor = Color.Orange, .Visible = False}
         Me.lbl_teilnehmer_headliner = New Label With {.Location = New Point(6, 6), .AutoSize = True, .Text = "Teilnehmer bearbeiten", .Font = New Font("Microsoft Sans Serif", 9.75!, FontStyle.Bold)}
         Me.person_endedit = New PictureBox With {.Location = New Point(700, 2), .Size = New Size(144, 24), .BackColor = Color.Gray, .Cursor = Cursors.Hand, .Visible = False}
-        Me.Label59 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Bearbeitung beenden", .ForeColor = Color.White, .BackColor = Color.Transparent}
+        Me.Label59 = New Label With {.Location = New Point(4, 4), .AutoSize = True, .Text = "Bearbeitung beenden", .ForeColor = Color.White, .BackColor = Color.Transparent, .Enabled = False}
         Me.GroupBox1 = New GroupBox With {.Location = New Point(5, 32), .Size = New Size(300, 272), .Text = "Person"}
         Me.Label60 = New Label With {.Location = New Point(8, 25), .AutoSize = True, .Text = "ID:"}
         Me.person_id = New TextBox With {.Location = New Point(95, 22), .Size = New Size(195, 20), .ReadOnly = True}
@@ -312,8 +313,15 @@ Partial Class mainform
         Me.btn_dashboard.Controls.AddRange(New Control() {Me.Label1})
         Me.Panel2.Controls.AddRange(New Control() {Me.pagename, Me.btn_dashboard, Me.btn_auswertung, Me.btn_veranstaltung, Me.btn_teilnehmer, Me.btn_einstellungen, Me.btn1_on, Me.btn2_on, Me.btn3_on, Me.btn4_on, Me.btn5_on, Me.dashboard_search, Me.dash_search_picbox, Me.btn_help, Me.btn_update, Me.btn_admin, Me.btn_close})
         Me.Controls.AddRange(New Control() {Me.Panel2, Me.main_tabcontrol})
-        'Unter Mono löst ein Doppelklick im Grid nur CellDoubleClick aus, nicht CellContentDoubleClick.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler Me.teilnehmer_datagrid.CellDoubleClick, AddressOf Me.teilnehmer_datagrid_CellContentDoubleClick
+        'Unter Mono löst ein Doppelklick im Grid nur CellDoubleClick aus, nicht CellContentDoubleClick, und in
+        'einer ListBox kein DoubleClick, nur MouseUp mit Clicks = 2 (nach der Auswahl).
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            AddHandler Me.teilnehmer_datagrid.CellDoubleClick, AddressOf Me.teilnehmer_datagrid_CellContentDoubleClick
+            AddHandler Me.va_laenderliste.MouseUp, Sub(s, e) If e.Clicks = 2 Then va_laenderliste_DoubleClick(s, e)
+            AddHandler Me.va_bogenklassenliste.MouseUp, Sub(s, e) If e.Clicks = 2 Then va_bogenklassenliste_DoubleClick(s, e)
+            AddHandler Me.va_altersklassenliste.MouseUp, Sub(s, e) If e.Clicks = 2 Then va_altersklassenliste_DoubleClick(s, e)
+            AddHandler Me.report_auswertungliste.MouseUp, Sub(s, e) If e.Clicks = 2 Then report_auswertungliste_DoubleClick(s, e)
+        End If
         Me.ClientSize = New Size(1400, 790)
         Me.Name = "mainform"
         Me.StartPosition = FormStartPosition.CenterScreen

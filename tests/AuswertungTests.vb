@@ -56,8 +56,7 @@ Public Class AuswertungTests
         Try
             Dim m = Hauptfenster()
             Klick(m.btn_auswertung)
-            m.report_auswertungliste.SelectedItem = m.report_auswertungliste.Items.Cast(Of FileInfo).First(Function(f) f.Name = "liste_test.html")
-            Ereignis(m.report_auswertungliste, "OnDoubleClick")
+            ListenDoppelklick(m.report_auswertungliste, m.report_auswertungliste.Items.Cast(Of FileInfo).First(Function(f) f.Name = "liste_test.html"))
 
             Assert.Equal(datei, m.report_fileurltxt.Text.Replace("\reports\", "/reports/"))
             Assert.True(File.Exists(m.report_fileurltxt.Text.Replace("\", "/")))

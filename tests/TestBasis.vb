@@ -81,6 +81,16 @@ Public MustInherit Class TestBasis
         Return m
     End Function
 
+    ''' <summary>Doppelklick auf einen Listeneintrag mit der Maus: zwei Klicks, der zweite mit Clicks = 2.</summary>
+    Protected Shared Sub ListenDoppelklick(liste As ListBox, eintrag As Object)
+        Dim r = liste.GetItemRectangle(liste.Items.IndexOf(eintrag))
+        For klicks = 1 To 2
+            Dim e As New MouseEventArgs(MouseButtons.Left, klicks, r.X + 3, r.Y + 3, 0)
+            Ereignis(liste, "OnMouseDown", e)
+            Ereignis(liste, "OnMouseUp", e)
+        Next
+    End Sub
+
     ''' <summary>Doppelklick auf eine Zeile des Teilnehmer-Grids, wie ihn der Benutzer macht.</summary>
     Protected Shared Sub TeilnehmerDoppelklick(m As mainform, zeile As Integer)
         m.teilnehmer_datagrid.CurrentCell = m.teilnehmer_datagrid.Rows(zeile).Cells(1)

@@ -7,11 +7,6 @@ Public Class VeranstaltungTests
         Return m
     End Function
 
-    Private Shared Sub Doppelklick(liste As ListBox, eintrag As String)
-        liste.SelectedItem = eintrag
-        Ereignis(liste, "OnDoubleClick")
-    End Sub
-
     <Fact>
     Sub Bearbeiten_warnt_entsperrt_und_Speichern_schreibt_und_startet_neu()
         Dim m = Veranstaltungsseite()
@@ -82,7 +77,7 @@ Public Class VeranstaltungTests
         Assert.Contains("St-Steiermark", m.person_land.Items.Cast(Of String))
         Assert.True(m.va_laenderliste.Enabled)
 
-        Doppelklick(m.va_laenderliste, "St-Steiermark")
+        ListenDoppelklick(m.va_laenderliste, "St-Steiermark")
         Assert.Equal("St", m.va_laender_kurz.Text)
         m.va_laender_kurz.Text = "ST"
         m.va_laender_name.Text = "Styria"
@@ -90,11 +85,11 @@ Public Class VeranstaltungTests
         Assert.Equal({"1|W|Wien", "2|ST|Styria"}, Abfrage("SELECT id, kurzzeichen, name FROM laender ORDER BY id"))
         Assert.Equal({"W-Wien", "ST-Styria"}, m.person_land.Items.Cast(Of String))
 
-        Doppelklick(m.va_laenderliste, "ST-Styria")
+        ListenDoppelklick(m.va_laenderliste, "ST-Styria")
         Antworte(DialogResult.No)
         Klick(m.va_btn_deletelaender)
         Assert.Equal(2, Abfrage("SELECT id FROM laender").Count)
-        Doppelklick(m.va_laenderliste, "ST-Styria")
+        ListenDoppelklick(m.va_laenderliste, "ST-Styria")
         Antworte(DialogResult.Yes)
         Klick(m.va_btn_deletelaender)
         Assert.Equal({"1|W|Wien"}, Abfrage("SELECT id, kurzzeichen, name FROM laender"))
@@ -115,7 +110,7 @@ Public Class VeranstaltungTests
         Assert.False(m.va_laender_colorpanel.Visible)
         Assert.True(m.btn_refresh_laender.Visible)
 
-        Doppelklick(m.va_laenderliste, "W-Wien")
+        ListenDoppelklick(m.va_laenderliste, "W-Wien")
         m.va_laender_name.Text = ""
         Klick(m.va_btn_savelaender)
         Assert.StartsWith("ERROR: Es ist kein Land ausgwählt", Meldungen.Last)
@@ -131,12 +126,12 @@ Public Class VeranstaltungTests
         Assert.Equal({"Bogenklasse 1", "Recurve"}, m.va_bogenklassenliste.Items.Cast(Of String))
         Assert.Contains("Recurve", m.person_bogenklasse.Items.Cast(Of String))
 
-        Doppelklick(m.va_bogenklassenliste, "Recurve")
+        ListenDoppelklick(m.va_bogenklassenliste, "Recurve")
         m.va_bogenklassen_name.Text = "Compound"
         Klick(m.va_btn_savebogenklassen)
         Assert.Equal({"Bogenklasse 1", "Compound"}, Abfrage("SELECT name FROM bogenklassen ORDER BY id"))
 
-        Doppelklick(m.va_bogenklassenliste, "Compound")
+        ListenDoppelklick(m.va_bogenklassenliste, "Compound")
         Antworte(DialogResult.Yes)
         Klick(m.va_btn_deletebogenklassen)
         Assert.Equal({"Bogenklasse 1"}, Abfrage("SELECT name FROM bogenklassen"))
@@ -157,12 +152,12 @@ Public Class VeranstaltungTests
         Assert.StartsWith("ERROR", Meldungen.Last)
         Assert.Equal({"Altersklasse 1", "Jugend"}, m.person_altersklasse.Items.Cast(Of String))
 
-        Doppelklick(m.va_altersklassenliste, "Jugend")
+        ListenDoppelklick(m.va_altersklassenliste, "Jugend")
         m.va_altersklassen_name.Text = "Junioren"
         Klick(m.va_btn_savealtersklassen)
         Assert.Equal({"Altersklasse 1", "Junioren"}, m.va_altersklassenliste.Items.Cast(Of String))
 
-        Doppelklick(m.va_altersklassenliste, "Junioren")
+        ListenDoppelklick(m.va_altersklassenliste, "Junioren")
         Antworte(DialogResult.No)
         Klick(m.va_btn_deletealtersklassen)
         Assert.Equal({"Altersklasse 1", "Junioren"}, Abfrage("SELECT name FROM altersklassen ORDER BY id"))
