@@ -108,6 +108,16 @@ Public MustInherit Class TestBasis
 
     ''' <summary>Führt den Wizard wie ein Benutzer bis zum Ende von Fertigstellen.</summary>
     Protected Function WizardDurchlaufen(demo As Boolean) As wizard
+        Dim w = WizardBisVeranstaltung()
+        w.va_demoimport.Checked = demo
+        w.btn_va_save.PerformClick()
+        w.btn_wizard_next.PerformClick()
+        Warte(Function() w.btn_wizard_end.Visible)
+        Return w
+    End Function
+
+    ''' <summary>Führt den Wizard bis zur Veranstaltungsseite, alle Felder ausgefüllt, noch nicht übernommen.</summary>
+    Protected Function WizardBisVeranstaltung() As wizard
         Dim w As New wizard
         w.Show()
         w.btn_wizard_next.PerformClick()
@@ -120,10 +130,6 @@ Public MustInherit Class TestBasis
         w.va_veranstalter.Text = "BSV Graz"
         w.va_tunierleiter.Text = "Hans Huber"
         w.va_schiedsrichter.Text = "Eva Öller"
-        w.va_demoimport.Checked = demo
-        w.btn_va_save.PerformClick()
-        w.btn_wizard_next.PerformClick()
-        Warte(Function() w.btn_wizard_end.Visible)
         Return w
     End Function
 

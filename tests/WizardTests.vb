@@ -41,17 +41,8 @@ Public Class WizardTests
 
     <Fact>
     Sub Leeres_Veranstaltungsfeld_zeigt_Fehler_und_sperrt_Fertigstellen()
-        Dim w As New wizard
-        w.Show()
-        w.btn_wizard_next.PerformClick()
-        w.settings_adminpw.Text = "geheim"
-        w.btn_settingssave.PerformClick()
-        w.btn_wizard_next.PerformClick()
-        w.va_name.Text = "Steiermark Cup"
-        w.va_ort.Text = "Graz"
-        w.va_veranstalter.Text = "BSV Graz"
+        Dim w = WizardBisVeranstaltung()
         w.va_tunierleiter.Text = ""
-        w.va_schiedsrichter.Text = "Eva Öller"
         w.btn_va_save.PerformClick()
 
         Assert.True(w.va_error.Visible)
