@@ -273,7 +273,7 @@ Public Class importer
 
             For Each alleveranstaltung In imp_checklistbox.Items
               ' The comparison is an exact, case-sensitive string match against the
-              ' "kurzzeichen-name" entries loaded above.
+              ' "kurzzeichen-name" entries loaded above and those inserted below.
               If landitm = alleveranstaltung Then
                 imp_itmexists.Text = "1"
               End If
@@ -299,6 +299,7 @@ Public Class importer
                 sqlcmd.ExecuteNonQuery()
                 sqlcmd.Dispose()
                 mscon.Close()
+                imp_checklistbox.Items.Add(landitm)
               Catch ez As Exception
                 MsgBox(ez.Message.ToString)
               End Try
@@ -363,6 +364,7 @@ Public Class importer
                 sqlcmd.ExecuteNonQuery()
                 sqlcmd.Dispose()
                 mscon.Close()
+                imp_checklistbox.Items.Add(bogenklasse)
               Catch ez As Exception
                 MsgBox(ez.Message.ToString)
               End Try
@@ -424,6 +426,7 @@ Public Class importer
                 sqlcmd.ExecuteNonQuery()
                 sqlcmd.Dispose()
                 mscon.Close()
+                imp_checklistbox.Items.Add(altersklasse)
               Catch ez As Exception
                 MsgBox(ez.Message.ToString)
               End Try

@@ -45,19 +45,19 @@ Public Class ImportTests
         Dim datei = Arbeitsmappe(
             {"Jörg", "Öllinger", "BSV Graz", "St-Steiermark", "Recurve", "Jugend", "A", "1", "0", "1", "1", "25", "joerg@example.at", "0664 111"},
             {"Dummy", "Person1", "Dummy Verein", "W-Wien", "Bogenklasse 1", "Altersklasse 1", "", "1", "0", "1", "0", "", "", ""},
-            {"Eva", "Berger", "BSV Wien", "W-Wien", "Bogenklasse 1", "Altersklasse 1", "", "1", "1", "0", "0", "", "", ""})
+            {"Eva", "Berger", "BSV Wien", "St-Steiermark", "Recurve", "Jugend", "", "1", "1", "0", "0", "", "", ""})
         Importieren(datei)
 
         Assert.Empty(Meldungen)
         Dim personen = Abfrage("SELECT vorname, nachname, verein, land, bogenklasse, altersklasse, gruppe, lizenz, gast, aktiv, bezahlt, bezahlt_summe, email, mobile, twenty, eighteen, total, veranstaltung FROM personen ORDER BY id")
         Assert.Equal({"Dummy|Person1|Dummy Verein|W-Wien|Bogenklasse 1|Altersklasse 1|-|1|0|1|0|-|dummy@person.net|+43 (0) 123 45 67 890|0|0|0|1",
                       "Jörg|Öllinger|BSV Graz|St-Steiermark|Recurve|Jugend|A|1|0|1|1|25|joerg@example.at|0664 111|0|0|0|1",
-                      "Eva|Berger|BSV Wien|W-Wien|Bogenklasse 1|Altersklasse 1|-|1|1|0|0|0|-|-|0|0|0|1"}, personen)
+                      "Eva|Berger|BSV Wien|St-Steiermark|Recurve|Jugend|-|1|1|0|0|0|-|-|0|0|0|1"}, personen)
         Assert.NotEqual("-", Abfrage("SELECT bezahlt_datum FROM personen WHERE vorname = 'Jörg'").Single)
         Assert.Equal({"-"}, Abfrage("SELECT bezahlt_datum FROM personen WHERE vorname = 'Eva'"))
         Assert.Equal({"W|Wien|1", "St|Steiermark|1"}, Abfrage("SELECT kurzzeichen, name, veranstaltung FROM laender ORDER BY id"))
-        Assert.Equal({"Bogenklasse 1", "Recurve"}, Abfrage("SELECT name FROM bogenklassen ORDER BY id"))
-        Assert.Equal({"Altersklasse 1", "Jugend"}, Abfrage("SELECT name FROM altersklassen ORDER BY id"))
+        Assert.Equal({"Bogenklasse 1|1", "Recurve|1"}, Abfrage("SELECT name, veranstaltung FROM bogenklassen ORDER BY id"))
+        Assert.Equal({"Altersklasse 1|1", "Jugend|1"}, Abfrage("SELECT name, veranstaltung FROM altersklassen ORDER BY id"))
 
         Dim neu As New mainform
         neu.Show()
