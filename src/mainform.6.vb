@@ -64,8 +64,8 @@ Partial Public Class mainform
         If IsDate(v_datum) Then
             va_datum.Value = CDate(v_datum)
         End If
-        'EditVeranstaltungAbort gibt diesen Text an va_datum zurück, darum in dessen eigenem Format
-        adm_active_veranstaltung_datum.Text = va_datum.Text
+        'EditVeranstaltungAbort gibt diesen Text an va_datum zurück, darum im langen Datumsformat, das dessen Text liest
+        adm_active_veranstaltung_datum.Text = va_datum.Value.ToLongDateString()
         va_zusatz.Text = v_zusatz
         va_veranstalter.Text = v_veranstalter
         va_tunierleiter.Text = v_tunierleiter

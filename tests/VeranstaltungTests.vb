@@ -48,19 +48,29 @@ Public Class VeranstaltungTests
 
     <Fact>
     Sub Abbrechen_stellt_Werte_wieder_her_und_sperrt()
+        Dim datum As New Date(2026, 10, 21)
         Dim m = Veranstaltungsseite()
-        Dim datum = m.va_datum.Value
+        Klick(m.va_btn_tunierbearbeiten)
+        m.va_datum.Value = datum
+        MitNeustart(Sub() Klick(m.btn_tuniersave))
+        m = New mainform
+        m.Show()
+        Klick(m.btn_veranstaltung)
         Klick(m.va_btn_tunierbearbeiten)
         m.va_name.Text = "Verworfen"
         m.va_datum.Value = datum.AddDays(3)
         Klick(m.btn_tunierabort)
 
         Assert.Equal("Steiermark Cup", m.va_name.Text)
-        Assert.Equal(datum.Date, m.va_datum.Value.Date)
+        Assert.Equal(datum, m.va_datum.Value.Date)
         Assert.True(m.va_name.ReadOnly)
         Assert.False(m.va_datum.Enabled)
         Assert.True(m.va_laenderpanel.Visible)
         Assert.Equal("Veranstaltung", m.va_vapanel_headliner.Text)
+
+        Klick(m.va_btn_tunierbearbeiten)
+        MitNeustart(Sub() Klick(m.btn_tuniersave))
+        Assert.Equal(datum, CDate(Abfrage("SELECT datum FROM veranstaltung WHERE id = 1").Single).Date)
     End Sub
 
     <Fact>
