@@ -26,7 +26,9 @@ Partial Public Class mainform
         command1.Parameters.AddWithValue("@name", l_name)
         command1.Parameters.AddWithValue("@kurzzeichen", l_kurzzeichen)
         Dim reader1 As SQLiteDataReader = command1.ExecuteReader()
-        ' With several matching rows, the id of the last row read is the one deleted.
+        ' With several matching rows, the id of the last row read is the one deleted. Without a
+        ' match the id stays 0 and no row is deleted.
+        l_id = 0
         While (reader1.Read())
             l_id = reader1(0)
         End While
@@ -79,10 +81,11 @@ Partial Public Class mainform
         connection1.Open()
         Dim command1 As SQLiteCommand = connection1.CreateCommand()
         ' The same lookup as for countries, matched only on name and event. The last matching row
-        ' wins.
+        ' wins, and without a match the id stays 0.
         command1.CommandText = "SELECT id FROM bogenklassen WHERE name = @name AND veranstaltung = " & sVeranstaltungsID & ""
         command1.Parameters.AddWithValue("@name", b_name)
         Dim reader1 As SQLiteDataReader = command1.ExecuteReader()
+        b_id = 0
         While (reader1.Read())
             b_id = reader1(0)
         End While
@@ -129,10 +132,12 @@ Partial Public Class mainform
         connection1.ConnectionString = "Data Source=" & "data/database/3dskillboard.s3db" & ";"
         connection1.Open()
         Dim command1 As SQLiteCommand = connection1.CreateCommand()
-        ' Matched on name and event only. With duplicate names, the last row read is deleted.
+        ' Matched on name and event only. With duplicate names, the last row read is deleted;
+        ' without a match the id stays 0.
         command1.CommandText = "SELECT id FROM altersklassen WHERE name = @name AND veranstaltung = " & sVeranstaltungsID & ""
         command1.Parameters.AddWithValue("@name", a_name)
         Dim reader1 As SQLiteDataReader = command1.ExecuteReader()
+        a_id = 0
         While (reader1.Read())
             a_id = reader1(0)
         End While
@@ -455,7 +460,7 @@ Partial Public Class mainform
         connection.ConnectionString = "Data Source=" & "data/database/3dskillboard.s3db" & ";"
         connection.Open()
         ' Zusatz is the only optional field. The other five must be non-empty, or nothing is
-        ' written, although the restart still follows.
+        ' written and the edit stays open.
         If va_name.Text = "" OrElse va_ort.Text = "" OrElse va_veranstalter.Text = "" OrElse va_tunierleiter.Text = "" OrElse va_schiedsrichter.Text = "" Then
             MsgBox("ERROR: Ein oder mehrere notwendige Felder sind leer. Änderung kann nicht gespeichert werden.")
         Else
@@ -489,15 +494,13 @@ Partial Public Class mainform
                 sqlcommand.Parameters.AddWithValue("@modify_date", If(sModifydate, ""))
                 sqlcommand.ExecuteNonQuery()
                 MsgBox("Veranstaltung erfolgreich aktuallisiert. Applikation wird neugestartet....")
+                ' Only a successful update restarts; the new instance shows what is stored.
+                Application.Restart()
             Catch ex As Exception
                 MsgBox(ex.Message.ToString)
             End Try
         End If
         connection.Close()
-        ' Restart runs on every path: after a successful update, after the empty-field message and
-        ' after a failed update. The new instance shows what is stored in the database, so edits
-        ' that were not saved are dropped.
-        Application.Restart()
     End Sub
 
     ''' <summary>

@@ -11,8 +11,9 @@ Partial Public Class mainform
     ''' </summary>
     Private Sub AUSWERTUNG_ALL_LOAD()
         ' The name is built from the event name and today's date, so running the report again on
-        ' the same day replaces that day's file.
-        Dim sReportname As String = va_name.Text & "_" & System.DateTime.Today & "_Gesamtauswertung.html"
+        ' the same day replaces that day's file. Characters that a file name cannot hold, such as the
+        ' slashes of a date format or of the event name, become "_", so the file stays in reports.
+        Dim sReportname As String = System.Text.RegularExpressions.Regex.Replace(va_name.Text & "_" & System.DateTime.Today, "[\\/:*?""<>|]", "_") & "_Gesamtauswertung.html"
         Dim sDirectory As String = Path.GetDirectoryName(Application.ExecutablePath)
         Dim sFilepath = sDirectory & "/reports/" & sReportname
 

@@ -250,12 +250,23 @@ Partial Public Class mainform
     End Sub
 
     Private Sub dashboard_search_Leave(sender As Object, e As EventArgs) Handles dashboard_search.Leave
-        ' Leaving always puts the placeholder back, discarding whatever was typed.
-        dashboard_search.Text = "Personen suche..."
+        ' Leaving an empty box puts the placeholder back; a typed search term stays.
+        If dashboard_search.Text = "" Then dashboard_search.Text = "Personen suche..."
     End Sub
 
     Private Sub btn_admin_Click(sender As Object, e As EventArgs) Handles btn_admin.Click
+        If teilnehmer_editmenupanel.Visible = True Then
+            If MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.Cancel Then Exit Sub
+        End If
         main_tabcontrol.SelectedTab = tab_admin
+        ' Like help and update, admin has no flagged menu button, so all five flags are "0".
+        btn1_on.Text = "0" : btn2_on.Text = "0" : btn3_on.Text = "0" : btn4_on.Text = "0" : btn5_on.Text = "0"
+        btn_dashboard.Image = My.Resources.menu_dashboard
+        btn_auswertung.Image = My.Resources.menu_auswertung
+        btn_veranstaltung.Image = My.Resources.menu_veranstaltung
+        btn_teilnehmer.Image = My.Resources.menu_teilnehmer
+        btn_einstellungen.Image = My.Resources.menu_einstellungen
+        pagename.Text = "Admin"
     End Sub
 
     Private Sub dashboard_skillboard_save_Click(sender As Object, e As EventArgs) Handles dashboard_skillboard_save.Click
@@ -454,11 +465,11 @@ Partial Public Class mainform
         person_nachname.Text = teilnehmer_datagrid.Item(2, i).Value
         person_verein.Text = teilnehmer_datagrid.Item(3, i).Value
         person_land.Text = teilnehmer_datagrid.Item(4, i).Value
-        ' Any exception while reading columns 14 and 15 is swallowed; email and mobile then keep
-        ' whatever the clear step left in them.
+        ' .ToString turns a DBNull cell into an empty string, so an empty email does not stop the
+        ' mobile number from being read. Any other exception is swallowed.
         Try
-            person_email.Text = teilnehmer_datagrid.Item(14, i).Value
-            person_mobile.Text = teilnehmer_datagrid.Item(15, i).Value
+            person_email.Text = teilnehmer_datagrid.Item(14, i).Value.ToString
+            person_mobile.Text = teilnehmer_datagrid.Item(15, i).Value.ToString
         Catch ex As Exception
 
         End Try

@@ -88,7 +88,8 @@ Partial Public Class mainform
     End Sub
 
     Private Sub va_laenderliste_DoubleClick(sender As Object, e As EventArgs) Handles va_laenderliste.DoubleClick
-        Dim land() = Split(va_laenderliste.SelectedItem, "-") 'Zelleneinträge werden zerstückelt
+        Dim land() = Split(va_laenderliste.SelectedItem, "-", 2) 'Zelleneinträge werden zerstückelt, der Name darf "-" enthalten
+        If UBound(land) < 1 Then Exit Sub 'Kein Eintrag gewählt
         ' The old values go into the labels before the input boxes are filled, so the save routine
         ' can still see which entry was picked after the user edits the boxes.
         va_laenderkurzzeichenold.Text = land(0) 'Kurzzeichen frägt Eintrag der Seperierung ab
@@ -407,11 +408,13 @@ Partial Public Class mainform
 #Region "Badge"
 
     Private Sub report_auswertungliste_DoubleClick(sender As Object, e As EventArgs) Handles report_auswertungliste.DoubleClick
+        ' A double-click beside the entries, with nothing selected, opens nothing.
+        If report_auswertungliste.SelectedItem Is Nothing Then Exit Sub
         Dim path As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
         report_fileurltxt.Clear()
         ' The file path is the program folder plus "\reports\" plus the entry's file name (Mono's
         ' FileInfo.ToString gives the full path). For example, entry "a.html" gives
-        ' "<programfolder>\reports\a.html". If nothing is selected, SelectedItem is Nothing and this fails.
+        ' "<programfolder>\reports\a.html".
         report_fileurltxt.Text = path & "\reports\" & report_auswertungliste.SelectedItem.Name
         ' The path is placed in the text box before the load call.
         ReportLoadAnzeige()

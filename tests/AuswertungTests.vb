@@ -43,8 +43,14 @@ Public Class AuswertungTests
             Assert.Contains(Path.GetFileName(datei), m.report_auswertungliste.Items.Cast(Of FileInfo).Select(Function(f) f.Name))
             Assert.True(m.report_btn_print.Visible)
             Assert.True(m.report_btn_savepdf.Visible)
+
+            m.va_name.Text = "Cup 1/2"
+            Klick(m.report_auswertung_gesamt)
+            Assert.Equal(Path.Combine(Berichte, "Cup 1_2_" & Date.Today.ToString("dd.MM.yyyy") & "_Gesamtauswertung.html"), m.report_fileurltxt.Text)
+            Assert.True(File.Exists(m.report_fileurltxt.Text))
         Finally
             File.Delete(datei)
+            File.Delete(Path.Combine(Berichte, "Cup 1_2_" & Date.Today.ToString("dd.MM.yyyy") & "_Gesamtauswertung.html"))
         End Try
     End Sub
 
@@ -56,6 +62,9 @@ Public Class AuswertungTests
         Try
             Dim m = Hauptfenster()
             Klick(m.btn_auswertung)
+            m.report_auswertungliste.SelectedIndex = -1
+            Ereignis(m.report_auswertungliste, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 2, 3, m.report_auswertungliste.Height - 5, 0))
+            Assert.Equal("", m.report_fileurltxt.Text)
             ListenDoppelklick(m.report_auswertungliste, m.report_auswertungliste.Items.Cast(Of FileInfo).First(Function(f) f.Name = "liste_test.html"))
 
             Assert.Equal(datei, m.report_fileurltxt.Text.Replace("\reports\", "/reports/"))

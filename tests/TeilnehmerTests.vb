@@ -84,6 +84,11 @@ Public Class TeilnehmerTests
         Assert.Equal({"BSV Leoben|1|290|30"}, Abfrage("SELECT verein, gast, total, bezahlt_summe FROM personen"))
         Assert.Equal("BSV Leoben", m.teilnehmer_datagrid.Rows(0).Cells(3).Value)
         Assert.False(m.teilnehmer_editmenupanel.Visible)
+
+        Abfrage("UPDATE personen SET email = NULL")
+        Klick(m.teilnehmer_datagridrefresh)
+        TeilnehmerDoppelklick(m, 0)
+        Assert.Equal({"", "+43 (0) 123 45 67 890"}, {m.person_email.Text, m.person_mobile.Text})
     End Sub
 
     <Fact>

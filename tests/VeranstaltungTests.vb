@@ -44,6 +44,10 @@ Public Class VeranstaltungTests
 
         Assert.StartsWith("ERROR: Ein oder mehrere notwendige Felder sind leer.", Meldungen(1))
         Assert.Equal({"Steiermark Cup|Graz"}, Abfrage("SELECT name, ort FROM veranstaltung"))
+        'Kein Neustart: die Bearbeitung bleibt offen, die Eingaben bleiben stehen
+        Assert.True(m.Visible)
+        Assert.False(m.va_name.ReadOnly)
+        Assert.Equal("Anderer Name", m.va_name.Text)
     End Sub
 
     <Fact>
@@ -104,6 +108,56 @@ Public Class VeranstaltungTests
         Klick(m.va_btn_deletelaender)
         Assert.Equal({"1|W|Wien"}, Abfrage("SELECT id, kurzzeichen, name FROM laender"))
         Assert.Equal({"W-Wien"}, m.va_laenderliste.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Sub Land_mit_Bindestrich_im_Namen_und_Doppelklick_ohne_Auswahl()
+        Dim m = Veranstaltungsseite()
+        m.va_laenderliste.SelectedIndex = -1
+        Ereignis(m.va_laenderliste, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 2, 3, m.va_laenderliste.Height - 5, 0))
+        Assert.False(m.va_btn_deletelaender.Visible)
+
+        Klick(m.va_btn_addland)
+        m.va_laender_kurz.Text = "BW"
+        m.va_laender_name.Text = "Baden-Württemberg"
+        Klick(m.va_btn_laenderaddsave)
+        ListenDoppelklick(m.va_laenderliste, "BW-Baden-Württemberg")
+        Assert.Equal({"BW", "Baden-Württemberg"}, {m.va_laender_kurz.Text, m.va_laender_name.Text})
+        Antworte(DialogResult.Yes)
+        Klick(m.va_btn_deletelaender)
+        Assert.Equal({"W|Wien"}, Abfrage("SELECT kurzzeichen, name FROM laender"))
+    End Sub
+
+    <Fact>
+    Sub Loeschen_eines_inzwischen_entfernten_Eintrags_loescht_keinen_anderen()
+        Dim m = Veranstaltungsseite()
+        Klick(m.va_btn_addland)
+        m.va_laender_kurz.Text = "St"
+        m.va_laender_name.Text = "Steiermark"
+        Klick(m.va_btn_laenderaddsave)
+        ListenDoppelklick(m.va_laenderliste, "St-Steiermark")
+        Abfrage("DELETE FROM laender WHERE kurzzeichen = 'St'")
+        Antworte(DialogResult.Yes)
+        Klick(m.va_btn_deletelaender)
+        Assert.Equal({"W|Wien"}, Abfrage("SELECT kurzzeichen, name FROM laender"))
+
+        Klick(m.va_btn_addbogenklasse)
+        m.va_bogenklassen_name.Text = "Recurve"
+        Klick(m.va_btn_bogenklasseaddsave)
+        ListenDoppelklick(m.va_bogenklassenliste, "Recurve")
+        Abfrage("DELETE FROM bogenklassen WHERE name = 'Recurve'")
+        Antworte(DialogResult.Yes)
+        Klick(m.va_btn_deletebogenklassen)
+        Assert.Equal({"Bogenklasse 1"}, Abfrage("SELECT name FROM bogenklassen"))
+
+        Klick(m.va_btn_addaltersklasse)
+        m.va_altersklassen_name.Text = "Jugend"
+        Klick(m.va_btn_altersklasseaddsave)
+        ListenDoppelklick(m.va_altersklassenliste, "Jugend")
+        Abfrage("DELETE FROM altersklassen WHERE name = 'Jugend'")
+        Antworte(DialogResult.Yes)
+        Klick(m.va_btn_deletealtersklassen)
+        Assert.Equal({"Altersklasse 1"}, Abfrage("SELECT name FROM altersklassen"))
     End Sub
 
     <Fact>
