@@ -109,8 +109,8 @@ Public Class importer
 
         Try
           ' The path is concatenated into the connection string, and the ACE OLE DB provider must
-          ' be installed.
-          mExcelConn = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + prove_open + ";Extended Properties=Excel 12.0 Xml;")
+          ' be installed. An old .xls workbook needs "Excel 8.0" instead of "Excel 12.0 Xml".
+          mExcelConn = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + prove_open + ";Extended Properties=" + If(prove_open.ToLower.EndsWith(".xls"), "Excel 8.0", "Excel 12.0 Xml") + ";")
           ' The sheet must be named "Tabelle1". Columns are read by position 0 to 13, so the
           ' template's column order is fixed.
           mExcelDA = New OleDbDataAdapter("select * from [Tabelle1$]", mExcelConn)
@@ -162,8 +162,8 @@ Public Class importer
             Dim twenty As Integer = 0
             Dim eighteen As Integer = 0
             ' The tournament id is the part of the combo text before ";". Text without a numeric
-            ' id fails this conversion.
-            Dim jkat As Integer = veranstaltung(0)
+            ' id is reported by the check below.
+            Dim jkat As String = veranstaltung(0)
             Dim modify_date As String = Date.Now()
 
             row_count += 1
@@ -223,9 +223,10 @@ Public Class importer
             End If
 
             'Check If Spalten leer sind
-            If jkat.ToString = "" Then
+            If Not IsNumeric(jkat) Then
               MsgBox("Error: Datencheck - Keine Korrekte Veranstaltung gewählt.")
               Me.Close()
+              Exit Sub
             Else
               'Rows to import write (Erstellung einer py list(x) innerhalb der Funktion)
               imp_import_listbox.Items.Add(vorname & ";" & nachname & ";" & verein & ";" & bundesland & ";" & bogenklasse & ";" & altersklasse & ";" & land & ";" & gruppe & ";" & lizenz & ";" & gastxd & ";" & aktiv & ";" & bezahlt_datum & ";" & bezahlt & ";" & bezahlt_summe & ";" & email & ";" & mobile & ";" & twenty & ";" & eighteen & ";" & jkat & ";" & modify_date)
@@ -267,8 +268,8 @@ Public Class importer
           For Each itm In imp_import_listbox.Items
             imp_progressbar.Value = imp_progressbar.Value + 1
             Dim itms As String() = Split(itm, ";")
-            ' The fourth field is split on "-" into kurzzeichen and name. A value without "-"
-            ' makes landsplit(1) fail, which is caught and shown per entry.
+            ' The fourth field is split at its first "-" into kurzzeichen and name. A value without
+            ' "-" makes landsplit(1) fail, which is caught and shown per entry.
             Dim landitm As String = itms(3)
 
             For Each alleveranstaltung In imp_checklistbox.Items
@@ -285,9 +286,10 @@ Public Class importer
               Try
                 Dim modify_date As String = Date.Now()
                 Dim veranstaltungsplit As String() = Split(imp_veranstaltung.Text, ";")
-                Dim landsplit As String() = Split(landitm, "-")
+                Dim landsplit As String() = Split(landitm, "-", 2)
 
-                ' The closed connection object is reopened for each insert.
+                ' The closed connection object is reopened for each insert, and closed again even
+                ' when the insert fails, so the next entry can open it.
                 mscon.ConnectionString = "Data Source=" + "data/database/3dskillboard.s3db;"
                 mscon.Open()
                 sqlcmd = mscon.CreateCommand
@@ -302,6 +304,7 @@ Public Class importer
                 imp_checklistbox.Items.Add(landitm)
               Catch ez As Exception
                 MsgBox(ez.Message.ToString)
+                mscon.Close()
               End Try
             End If
             ' Reset so the next entry starts unmatched.
@@ -367,6 +370,7 @@ Public Class importer
                 imp_checklistbox.Items.Add(bogenklasse)
               Catch ez As Exception
                 MsgBox(ez.Message.ToString)
+                mscon.Close()
               End Try
             End If
             imp_itmexists.Text = "0"
@@ -429,6 +433,7 @@ Public Class importer
                 imp_checklistbox.Items.Add(altersklasse)
               Catch ez As Exception
                 MsgBox(ez.Message.ToString)
+                mscon.Close()
               End Try
             End If
             imp_itmexists.Text = "0"

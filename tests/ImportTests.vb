@@ -9,6 +9,7 @@ Public Class ImportTests
     ''' <summary>Schreibt eine Arbeitsmappe mit Blatt Tabelle1, Kopfzeile wie die Vorlage und den Zeilen.</summary>
     Private Shared Function Arbeitsmappe(ParamArray zeilen As String()()) As String
         Dim pfad = Path.GetFullPath("import_test.xlsx")
+        File.Delete(pfad)
         Dim teile As New Dictionary(Of String, String) From {
             {"[Content_Types].xml", "<Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/><Override PartName=""/xl/worksheets/sheet1.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/></Types>"},
             {"_rels/.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument"" Target=""xl/workbook.xml""/></Relationships>"},
@@ -28,13 +29,14 @@ Public Class ImportTests
         Return pfad
     End Function
 
-    Private Function Importieren(datei As String) As importer
+    Private Function Importieren(datei As String, Optional veranstaltung As String = Nothing) As importer
         Dim m = Hauptfenster()
         Klick(m.btn_teilnehmer)
         Klick(m.teilnehmer_btn_import)
         Dim imp = Application.OpenForms.OfType(Of importer).Single
         Assert.Equal("1;Steiermark Cup", imp.imp_veranstaltung.Text)
         Assert.Equal({"1;Steiermark Cup"}, imp.imp_veranstaltung.Items.Cast(Of String))
+        If veranstaltung IsNot Nothing Then imp.imp_veranstaltung.Text = veranstaltung
         imp.imp_filepathtxt.Text = datei
         MitNeustart(Sub() imp.imp_btn_import.PerformClick())
         Return imp
@@ -73,6 +75,21 @@ Public Class ImportTests
 
         Assert.Equal("Error: Datencheck - Nachname darf nicht leer sein. Überprüfe das Excel File.", Meldungen.First)
         Assert.Empty(Abfrage("SELECT id FROM personen WHERE vorname = 'Max'"))
+
+        Importieren(Arbeitsmappe({"Max", "Muster", "BSV Graz", "W-Wien", "Bogenklasse 1", "Altersklasse 1", "", "1", "0", "1", "0", "", "", ""}), "--- Wähle ---")
+        Assert.Equal("Error: Datencheck - Keine Korrekte Veranstaltung gewählt.", Meldungen.Last)
+        Assert.Empty(Abfrage("SELECT id FROM personen WHERE vorname = 'Max'"))
+    End Sub
+
+    <Fact>
+    Sub Land_ohne_Bindestrich_wird_gemeldet_und_die_folgenden_Laender_angelegt()
+        Dim datei = Arbeitsmappe(
+            {"Max", "Muster", "BSV Graz", "Wien", "Bogenklasse 1", "Altersklasse 1", "", "1", "0", "1", "0", "", "", ""},
+            {"Eva", "Berger", "BSV Ulm", "BW-Baden-Württemberg", "Bogenklasse 1", "Altersklasse 1", "", "1", "0", "1", "0", "", "", ""})
+        Importieren(datei)
+
+        Assert.Single(Meldungen)
+        Assert.Equal({"W|Wien|1", "BW|Baden-Württemberg|1"}, Abfrage("SELECT kurzzeichen, name, veranstaltung FROM laender ORDER BY id"))
     End Sub
 
     <Fact>
