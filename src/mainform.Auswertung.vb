@@ -109,7 +109,7 @@ Partial Public Class mainform
         sVeranstaltunsName = Replace(sVeranstaltunsName, "ü", "&uuml;")
         sVeranstaltunsName = Replace(sVeranstaltunsName, "ß", "&szlig;")
 
-        Dim fileName = Split(sVeranstaltungsDatum, " ")
+        Dim sDatumTeile = Split(sVeranstaltungsDatum, " ")
         Dim sContent = vbCrLf & "<html>" &
             vbCrLf & "<head>" &
             vbCrLf & "<title>" & sReportname & "</title>" &
@@ -128,7 +128,7 @@ Partial Public Class mainform
             vbCrLf & "  <tr>" &
             vbCrLf & "<td><b>Gesamtauswertung<b></td>" &
             vbCrLf & "<td><b>" & sVeranstaltungsort & "</b></td>" &
-            vbCrLf & "<td>" & fileName(0) & "</td>" &
+            vbCrLf & "<td>" & sDatumTeile(0) & "</td>" &
             vbCrLf & "</tr>" &
             vbCrLf & "</table>" &
             vbCrLf & "<br><br>"
@@ -145,7 +145,6 @@ Partial Public Class mainform
         'Reportgenerierung
 
         Dim i = 1
-        Dim j = 0
 
         Try
             For Each item In report_bogenalterklassen_liste.Items
@@ -333,7 +332,7 @@ Partial Public Class mainform
     ''' Database selects run before the field loaders. AddAutoCompletePersonSearch reads
     ''' adm_personen_liste, so it must stay after whatever fills that list.
     ''' </summary>
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub mainform_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'load data from database
         SelectAlleVeranstaltung()
@@ -359,13 +358,9 @@ Partial Public Class mainform
         teilnehmer_editmenupanel.Visible = False
 
 
-        Dim teilnehmer_menupanel_value As Integer = teilnehmer_menupanel.Height
-        Dim teilnehmer_personenpanel_value As Integer = teilnehmer_personenpanel.Height
         ' The outer panel fits both inner panels plus a 19 px gap. For example, 40 + 400 + 19
         ' gives 459.
-        Dim teilnehmer_verwaltungspanel_value As Integer = teilnehmer_menupanel_value + teilnehmer_personenpanel_value + 19
-
-        teilnehmer_verwaltungspanel.Height = teilnehmer_verwaltungspanel_value
+        teilnehmer_verwaltungspanel.Height = teilnehmer_menupanel.Height + teilnehmer_personenpanel.Height + 19
 
         teilnehmer_verwaltungspanel.Location = New Point(334, 15)
         ' Not applied to None (0) sets every bit, which includes Top, Bottom, Left and Right, so

@@ -307,7 +307,7 @@ Partial Public Class mainform
     ''' <summary>
     ''' Alle Skillboard-Zeilen in Datenbank speichern
     ''' </summary>
-    Private Sub SkillboardUpdateOLD()
+    Private Sub SkillboardUpdateAll()
         Dim connection As SQLiteConnection = New SQLiteConnection
         connection.ConnectionString = "Data Source=" & "data/database/3dskillboard.s3db" & ";"
         connection.Open()

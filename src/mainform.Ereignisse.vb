@@ -384,11 +384,10 @@ Partial Public Class mainform
 #Region "Skillboard"
 
     ''' <summary>
-    ''' Despite its name, this handler is wired to CellValueChanged. That event fires for every
-    ''' changed cell value, including values written from code, so the label check above is the only
-    ''' gate.
+    ''' CellValueChanged fires for every changed cell value, including values written from code, so
+    ''' the label check below is the only gate.
     ''' </summary>
-    Private Sub skillboard_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles skillboard.CellValueChanged
+    Private Sub skillboard_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles skillboard.CellValueChanged
         ' This is a string comparison, not a numeric one: "1", "2" and "10" pass, while "0" and an
         ' empty label do not. SkillboardUpdate only runs while the label holds such a value.
         If skillboard_initiator_value.Text >= "1" Then

@@ -32,10 +32,10 @@ Partial Public Class mainform
     ''' </summary>
     Private Sub btn_dashboard_Click(sender As Object, e As EventArgs) Handles btn_dashboard.Click
         If teilnehmer_editmenupanel.Visible = True Then
-            Dim showvar As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-            If showvar = DialogResult.Cancel Then
+            Dim antwort As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+            If antwort = DialogResult.Cancel Then
                 Exit Sub
-            ElseIf showvar = DialogResult.OK Then
+            ElseIf antwort = DialogResult.OK Then
                 ' Exactly one btnN_on flag becomes "1"; the hover handlers read these flags, so
                 ' flag and image must be changed together.
                 btn1_on.Text = "1" : btn2_on.Text = "0" : btn3_on.Text = "0" : btn4_on.Text = "0" : btn5_on.Text = "0"
@@ -64,10 +64,10 @@ Partial Public Class mainform
 
     Private Sub btn_auswertung_Click(sender As Object, e As EventArgs) Handles btn_auswertung.Click
         If teilnehmer_editmenupanel.Visible = True Then
-            Dim showvar As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-            If showvar = DialogResult.Cancel Then
+            Dim antwort As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+            If antwort = DialogResult.Cancel Then
                 Exit Sub
-            ElseIf showvar = DialogResult.OK Then
+            ElseIf antwort = DialogResult.OK Then
                 btn1_on.Text = "0" : btn2_on.Text = "1" : btn3_on.Text = "0" : btn4_on.Text = "0" : btn5_on.Text = "0"
                 btn_dashboard.Image = My.Resources.menu_dashboard
                 btn_auswertung.Image = My.Resources.menu_auswertung_on
@@ -92,10 +92,10 @@ Partial Public Class mainform
 
     Private Sub btn_veranstaltung_Click(sender As Object, e As EventArgs) Handles btn_veranstaltung.Click
         If teilnehmer_editmenupanel.Visible = True Then
-            Dim showvar As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-            If showvar = DialogResult.Cancel Then
+            Dim antwort As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+            If antwort = DialogResult.Cancel Then
                 Exit Sub
-            ElseIf showvar = DialogResult.OK Then
+            ElseIf antwort = DialogResult.OK Then
                 btn1_on.Text = "0" : btn2_on.Text = "0" : btn3_on.Text = "1" : btn4_on.Text = "0" : btn5_on.Text = "0"
                 btn_dashboard.Image = My.Resources.menu_dashboard
                 btn_auswertung.Image = My.Resources.menu_auswertung
@@ -120,10 +120,10 @@ Partial Public Class mainform
 
     Private Sub btn_teilnehmer_Click(sender As Object, e As EventArgs) Handles btn_teilnehmer.Click
         If teilnehmer_editmenupanel.Visible = True Then
-            Dim showvar As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-            If showvar = DialogResult.Cancel Then
+            Dim antwort As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+            If antwort = DialogResult.Cancel Then
                 Exit Sub
-            ElseIf showvar = DialogResult.OK Then
+            ElseIf antwort = DialogResult.OK Then
                 btn1_on.Text = "0" : btn2_on.Text = "0" : btn3_on.Text = "0" : btn4_on.Text = "1" : btn5_on.Text = "0"
                 btn_dashboard.Image = My.Resources.menu_dashboard
                 btn_auswertung.Image = My.Resources.menu_auswertung
@@ -153,10 +153,10 @@ Partial Public Class mainform
 
     Private Sub btn_einstellungen_Click(sender As Object, e As EventArgs) Handles btn_einstellungen.Click
         If teilnehmer_editmenupanel.Visible = True Then
-            Dim showvar As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-            If showvar = DialogResult.Cancel Then
+            Dim antwort As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+            If antwort = DialogResult.Cancel Then
                 Exit Sub
-            ElseIf showvar = DialogResult.OK Then
+            ElseIf antwort = DialogResult.OK Then
                 btn1_on.Text = "0" : btn2_on.Text = "0" : btn3_on.Text = "0" : btn4_on.Text = "0" : btn5_on.Text = "1"
                 btn_dashboard.Image = My.Resources.menu_dashboard
                 btn_auswertung.Image = My.Resources.menu_auswertung
@@ -180,10 +180,10 @@ Partial Public Class mainform
 
     Private Sub btn_help_Click(sender As Object, e As EventArgs) Handles btn_help.Click
         If teilnehmer_editmenupanel.Visible = True Then
-            Dim showvar As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-            If showvar = DialogResult.Cancel Then
+            Dim antwort As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+            If antwort = DialogResult.Cancel Then
                 Exit Sub
-            ElseIf showvar = DialogResult.OK Then
+            ElseIf antwort = DialogResult.OK Then
                 main_tabcontrol.SelectedTab = tab_help
                 ' Help is not one of the five flagged menu buttons, so every flag is "0" and no
                 ' menu image stays highlighted; hover then swaps images on all of them.
@@ -209,10 +209,10 @@ Partial Public Class mainform
 
     Private Sub btn_update_Click(sender As Object, e As EventArgs) Handles btn_update.Click
         If teilnehmer_editmenupanel.Visible = True Then
-            Dim showvar As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-            If showvar = DialogResult.Cancel Then
+            Dim antwort As DialogResult = MessageBox.Show("WARNUNG! " & vbCrLf & "Nicht gespeicherte Änderungen gehen womöglich verloren.", "Warnung", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+            If antwort = DialogResult.Cancel Then
                 Exit Sub
-            ElseIf showvar = DialogResult.OK Then
+            ElseIf antwort = DialogResult.OK Then
                 main_tabcontrol.SelectedTab = tab_update
                 ' As with help, all five flags are "0" because update has no flagged menu button.
                 btn1_on.Text = "0" : btn2_on.Text = "0" : btn3_on.Text = "0" : btn4_on.Text = "0" : btn5_on.Text = "0"
@@ -270,7 +270,7 @@ Partial Public Class mainform
     End Sub
 
     Private Sub dashboard_skillboard_save_Click(sender As Object, e As EventArgs) Handles dashboard_skillboard_save.Click
-        SkillboardUpdateOLD()
+        SkillboardUpdateAll()
     End Sub
 
     Private Sub dahsboard_skillboard_refresh_Click(sender As Object, e As EventArgs) Handles dahsboard_skillboard_refresh.Click
@@ -438,9 +438,8 @@ Partial Public Class mainform
         teilnehmer_editmenupanel.Visible = True
 
         ' Panel größenanpassen
-        Dim abc As Integer = teilnehmer_personenpanel.Height
         ' The management panel takes the height of the person panel so both line up.
-        teilnehmer_verwaltungspanel.Height = abc
+        teilnehmer_verwaltungspanel.Height = teilnehmer_personenpanel.Height
         teilnehmer_verwaltungspanel.Location = New Point(334, 346)
         ' -1 sets every AnchorStyles bit, so all four edges are anchored and the panel resizes
         ' with the form.
