@@ -15,13 +15,13 @@ Public Class importer
         sqlcmd = mscon.CreateCommand
         sqlcmd.CommandText = "SELECT id,name FROM veranstaltung"
 
-        Dim sdrstr As SQLiteDataReader
-        sdrstr = sqlcmd.ExecuteReader
+        Dim reader As SQLiteDataReader
+        reader = sqlcmd.ExecuteReader
 
-        While sdrstr.Read
+        While reader.Read
             ' Items hold "id;name". Later code splits on ";" and takes index 0 as the tournament
             ' id.
-            imp_veranstaltung.Items.Add(String.Format("{0};{1}", sdrstr(0), sdrstr(1)))
+            imp_veranstaltung.Items.Add(String.Format("{0};{1}", reader(0), reader(1)))
         End While
 
         sqlcmd.Dispose()
@@ -37,12 +37,12 @@ Public Class importer
         sqlcmd = mscon.CreateCommand
         sqlcmd.CommandText = "SELECT id,name FROM veranstaltung WHERE active = 1"
 
-        Dim sdrstr As SQLiteDataReader
-        sdrstr = sqlcmd.ExecuteReader
+        Dim reader As SQLiteDataReader
+        reader = sqlcmd.ExecuteReader
 
-        While sdrstr.Read
+        While reader.Read
             ' If several tournaments are active, the last row read wins.
-            imp_veranstaltung.Text = String.Format("{0};{1}", sdrstr(0), sdrstr(1))
+            imp_veranstaltung.Text = String.Format("{0};{1}", reader(0), reader(1))
         End While
 
         sqlcmd.Dispose()
@@ -62,13 +62,11 @@ Public Class importer
         ' warns without blocking the import.
         Dim processor_architecture As String = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Environment", False).GetValue("PROCESSOR_ARCHITECTURE")
 
-        Const SECTION As String = "AMD64"
-        Const SECTION2 As String = "x86"
 
         Select Case processor_architecture
-            Case SECTION
+            Case "AMD64"
                 Exit Select
-            Case SECTION2
+            Case "x86"
                 MsgBox("Achtung: Sie besitzen ein x86 OS, eventuell funktioniert der Import nicht korrekt.")
                 Exit Select
             Case Else
@@ -83,25 +81,25 @@ Public Class importer
             OpenFileDialog1.InitialDirectory = Path.GetDirectoryName(Application.ExecutablePath)
             OpenFileDialog1.Filter = "Microsoft Excel|*.xlsx|Old Microsoft Excel|*.xls"
             If OpenFileDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                Dim prove_open As String = OpenFileDialog1.FileName
+                Dim dateipfad As String = OpenFileDialog1.FileName
                 imp_filepathtxt.Text = ""
-                imp_filepathtxt.Text = prove_open
+                imp_filepathtxt.Text = dateipfad
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
   Private Sub imp_btn_import_Click(sender As Object, e As EventArgs) Handles imp_btn_import.Click
-    Dim prove_open As String = imp_filepathtxt.Text
+    Dim dateipfad As String = imp_filepathtxt.Text
 
-    If prove_open = "" Then
+    If dateipfad = "" Then
       MsgBox("ERROR: Es ist kein EXCEL File zum importieren ausgewählt.")
     Else
       Threading.Thread.Sleep(500)
       imp_progresstxt.Text = "Überprüfe daten... - Bitte um etwas geduld."
       ' A path that does not exist leaves the form as it is, with only the status text changed.
-      If File.Exists(prove_open) Then
+      If File.Exists(dateipfad) Then
         imp_mainpanel.Hide()
         Dim mExcelConn As OleDbConnection
         Dim mExcelDA As OleDbDataAdapter
@@ -110,7 +108,7 @@ Public Class importer
         Try
           ' The path is concatenated into the connection string, and the ACE OLE DB provider must
           ' be installed. An old .xls workbook needs "Excel 8.0" instead of "Excel 12.0 Xml".
-          mExcelConn = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + prove_open + ";Extended Properties=" + If(prove_open.ToLower.EndsWith(".xls"), "Excel 8.0", "Excel 12.0 Xml") + ";")
+          mExcelConn = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + dateipfad + ";Extended Properties=" + If(dateipfad.ToLower.EndsWith(".xls"), "Excel 8.0", "Excel 12.0 Xml") + ";")
           ' The sheet must be named "Tabelle1". Columns are read by position 0 to 13, so the
           ' template's column order is fixed.
           mExcelDA = New OleDbDataAdapter("select * from [Tabelle1$]", mExcelConn)
@@ -127,7 +125,7 @@ Public Class importer
           imp_progressbar.Value = 10
           Threading.Thread.Sleep(500)
         Catch ex As Exception
-          MsgBox(ex.Message.ToString)
+          MsgBox(ex.Message)
           Me.Close()
         End Try
 
@@ -137,9 +135,9 @@ Public Class importer
         Dim row_count As Integer = 0
 
         'Datencheck
-        For Each mrows As DataGridViewRow In imp_exceldatagridview.Rows
+        For Each row As DataGridViewRow In imp_exceldatagridview.Rows
           imp_progressbar.Value = imp_progressbar.Value + 1
-          If mrows.IsNewRow = False Then
+          If row.IsNewRow = False Then
             ' row_count rises only for real rows, and the placeholder row comes last, so it equals
             ' the grid row index.
             Dim vorname = imp_exceldatagridview.Item(0, row_count).Value
@@ -151,7 +149,7 @@ Public Class importer
             Dim land = imp_exceldatagridview.Item(6, row_count).Value
             Dim gruppe = imp_exceldatagridview.Item(7, row_count).Value
             Dim lizenz = imp_exceldatagridview.Item(8, row_count).Value
-            Dim gastxd = imp_exceldatagridview.Item(9, row_count).Value
+            Dim gast = imp_exceldatagridview.Item(9, row_count).Value
             Dim aktiv = imp_exceldatagridview.Item(10, row_count).Value
             ' Date.Now converted to a string uses the current culture's format.
             Dim bezahlt_datum As String = Date.Now
@@ -163,7 +161,7 @@ Public Class importer
             Dim eighteen As Integer = 0
             ' The tournament id is the part of the combo text before ";". Text without a numeric
             ' id is reported by the check below.
-            Dim jkat As String = veranstaltung(0)
+            Dim veranstaltung_id As String = veranstaltung(0)
             Dim modify_date As String = Date.Now()
 
             row_count += 1
@@ -206,8 +204,8 @@ Public Class importer
             If lizenz.ToString = "" Then
               lizenz = 0
             End If
-            If gastxd.ToString = "" Then
-              gastxd = 0
+            If gast.ToString = "" Then
+              gast = 0
             End If
             If aktiv.ToString = "" Then
               aktiv = 0
@@ -223,13 +221,13 @@ Public Class importer
             End If
 
             'Check If Spalten leer sind
-            If Not IsNumeric(jkat) Then
+            If Not IsNumeric(veranstaltung_id) Then
               MsgBox("Error: Datencheck - Keine Korrekte Veranstaltung gewählt.")
               Me.Close()
               Exit Sub
             Else
               'Rows to import write (Erstellung einer py list(x) innerhalb der Funktion)
-              imp_import_listbox.Items.Add(vorname & ";" & nachname & ";" & verein & ";" & bundesland & ";" & bogenklasse & ";" & altersklasse & ";" & land & ";" & gruppe & ";" & lizenz & ";" & gastxd & ";" & aktiv & ";" & bezahlt_datum & ";" & bezahlt & ";" & bezahlt_summe & ";" & email & ";" & mobile & ";" & twenty & ";" & eighteen & ";" & jkat & ";" & modify_date)
+              imp_import_listbox.Items.Add(vorname & ";" & nachname & ";" & verein & ";" & bundesland & ";" & bogenklasse & ";" & altersklasse & ";" & land & ";" & gruppe & ";" & lizenz & ";" & gast & ";" & aktiv & ";" & bezahlt_datum & ";" & bezahlt & ";" & bezahlt_summe & ";" & email & ";" & mobile & ";" & twenty & ";" & eighteen & ";" & veranstaltung_id & ";" & modify_date)
             End If
           End If
         Next
@@ -253,11 +251,11 @@ Public Class importer
           sqlcmd = mscon.CreateCommand
           sqlcmd.CommandText = "SELECT kurzzeichen, name FROM laender"
 
-          Dim sdrstr As SQLiteDataReader
-          sdrstr = sqlcmd.ExecuteReader
+          Dim reader As SQLiteDataReader
+          reader = sqlcmd.ExecuteReader
 
-          While sdrstr.Read
-            imp_checklistbox.Items.Add(String.Format("{0}-{1}", sdrstr(0), sdrstr(1)))
+          While reader.Read
+            imp_checklistbox.Items.Add(String.Format("{0}-{1}", reader(0), reader(1)))
           End While
 
           sqlcmd.Dispose()
@@ -272,10 +270,10 @@ Public Class importer
             ' "-" makes landsplit(1) fail, which is caught and shown per entry.
             Dim landitm As String = itms(3)
 
-            For Each alleveranstaltung In imp_checklistbox.Items
+            For Each vorhanden In imp_checklistbox.Items
               ' The comparison is an exact, case-sensitive string match against the
               ' "kurzzeichen-name" entries loaded above and those inserted below.
-              If landitm = alleveranstaltung Then
+              If landitm = vorhanden Then
                 imp_itmexists.Text = "1"
               End If
             Next
@@ -302,8 +300,8 @@ Public Class importer
                 sqlcmd.Dispose()
                 mscon.Close()
                 imp_checklistbox.Items.Add(landitm)
-              Catch ez As Exception
-                MsgBox(ez.Message.ToString)
+              Catch ex As Exception
+                MsgBox(ex.Message)
                 mscon.Close()
               End Try
             End If
@@ -331,11 +329,11 @@ Public Class importer
           ' Bow classes are matched by name only, across all tournaments.
           sqlcmd.CommandText = "SELECT name FROM bogenklassen"
 
-          Dim sdrstr As SQLiteDataReader
-          sdrstr = sqlcmd.ExecuteReader
+          Dim reader As SQLiteDataReader
+          reader = sqlcmd.ExecuteReader
 
-          While sdrstr.Read
-            imp_checklistbox.Items.Add(String.Format("{0}", sdrstr(0)))
+          While reader.Read
+            imp_checklistbox.Items.Add(String.Format("{0}", reader(0)))
           End While
 
           sqlcmd.Dispose()
@@ -347,8 +345,8 @@ Public Class importer
             Dim itms As String() = Split(itm, ";")
             Dim bogenklasse As String = itms(4)
 
-            For Each alleveranstaltung In imp_checklistbox.Items
-              If bogenklasse = alleveranstaltung Then
+            For Each vorhanden In imp_checklistbox.Items
+              If bogenklasse = vorhanden Then
                 imp_itmexists.Text = "1"
               End If
             Next
@@ -368,8 +366,8 @@ Public Class importer
                 sqlcmd.Dispose()
                 mscon.Close()
                 imp_checklistbox.Items.Add(bogenklasse)
-              Catch ez As Exception
-                MsgBox(ez.Message.ToString)
+              Catch ex As Exception
+                MsgBox(ex.Message)
                 mscon.Close()
               End Try
             End If
@@ -395,11 +393,11 @@ Public Class importer
           ' Age classes are matched by name only, across all tournaments.
           sqlcmd.CommandText = "SELECT name FROM altersklassen"
 
-          Dim sdrstr As SQLiteDataReader
-          sdrstr = sqlcmd.ExecuteReader
+          Dim reader As SQLiteDataReader
+          reader = sqlcmd.ExecuteReader
 
-          While sdrstr.Read
-            imp_checklistbox.Items.Add(String.Format("{0}", sdrstr(0)))
+          While reader.Read
+            imp_checklistbox.Items.Add(String.Format("{0}", reader(0)))
           End While
 
           sqlcmd.Dispose()
@@ -410,8 +408,8 @@ Public Class importer
             Dim itms As String() = Split(itm, ";")
             Dim altersklasse As String = itms(5)
 
-            For Each alleveranstaltung In imp_checklistbox.Items
-              If altersklasse = alleveranstaltung Then
+            For Each vorhanden In imp_checklistbox.Items
+              If altersklasse = vorhanden Then
                 imp_itmexists.Text = "1"
               End If
             Next
@@ -431,8 +429,8 @@ Public Class importer
                 sqlcmd.Dispose()
                 mscon.Close()
                 imp_checklistbox.Items.Add(altersklasse)
-              Catch ez As Exception
-                MsgBox(ez.Message.ToString)
+              Catch ex As Exception
+                MsgBox(ex.Message)
                 mscon.Close()
               End Try
             End If
@@ -465,17 +463,17 @@ Public Class importer
           ' No WHERE clause, so a person registered for any tournament counts as already present.
           sqlcmd.CommandText = "SELECT vorname,nachname,verein FROM personen"
 
-          Dim sdrstr As SQLiteDataReader
-          sdrstr = sqlcmd.ExecuteReader
+          Dim reader As SQLiteDataReader
+          reader = sqlcmd.ExecuteReader
 
-          While sdrstr.Read
-            imp_checklistbox.Items.Add(String.Format("{0};{1};{2}", sdrstr(0), sdrstr(1), sdrstr(2)))
+          While reader.Read
+            imp_checklistbox.Items.Add(String.Format("{0};{1};{2}", reader(0), reader(1), reader(2)))
           End While
 
           sqlcmd.Dispose()
           mscon.Close()
-        Catch ez As Exception
-          MsgBox(ez.Message.ToString)
+        Catch ex As Exception
+          MsgBox(ex.Message)
           Me.Close()
         End Try
 
@@ -504,7 +502,7 @@ Public Class importer
               Dim verein As String = itms(2)
               Dim bundesland As String = itms(3)
               Dim bogenklasse As String = itms(4)
-              Dim altersklasse As Object = itms(5)
+              Dim altersklasse As String = itms(5)
               Dim land As String = itms(6)
               Dim gruppe As String = itms(7)
               Dim lizenz As String = itms(8)
@@ -514,9 +512,9 @@ Public Class importer
               Dim bezahlt As String = itms(12)
               Dim bezahlt_summe As String = itms(13)
               Dim email As String = itms(14)
-              Dim mobile As String = CStr(0)
-              Dim twenty As String = CStr(0)
-              Dim eighteen As String = CStr(0)
+              Dim mobile As String = "0"
+              Dim twenty As String = "0"
+              Dim eighteen As String = "0"
               Dim veranstaltung_id As Integer = veranstaltung(0)
               Dim modify_date As String = Date.Now
               ' The paid date is set only when aktiv is exactly "1". Otherwise "-" is stored.
@@ -560,12 +558,12 @@ Public Class importer
                 sqlcmd.ExecuteNonQuery()
                 sqlcmd.Dispose()
                 mscon.Close()
-              Catch ez As Exception
-                MsgBox(ez.Message.ToString)
+              Catch ex As Exception
+                MsgBox(ex.Message)
                 Me.Close()
               End Try
             Catch ex As Exception
-              MsgBox(ex.Message.ToString)
+              MsgBox(ex.Message)
             End Try
           End If
           imp_itmexists.Text = "0"

@@ -299,7 +299,7 @@ Partial Public Class mainform
         Try
             SkillboardZeileSpeichern(connection, skillboard.CurrentRow)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         connection.Close()
     End Sub
@@ -319,7 +319,7 @@ Partial Public Class mainform
             Next
             MsgBox("Skillboard erfolgreich gespeichert.")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         connection.Close()
     End Sub
@@ -451,7 +451,7 @@ Partial Public Class mainform
             sqlcommand.ExecuteNonQuery()
             MsgBox("Teilnehmer erfolgreich angelegt.")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         connection.Close()
         PersonChangeFormClear()
@@ -477,7 +477,7 @@ Partial Public Class mainform
             sqlcommand.ExecuteNonQuery()
             MsgBox("Teilnehmer erfolgreich gespeichert.")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         connection.Close()
         PersonChangeFormClear()
@@ -500,7 +500,7 @@ Partial Public Class mainform
                 sqlcommand.ExecuteNonQuery()
                 MsgBox("Löschvorgang erfolgreich.")
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
             connection.Close()
         End If
@@ -546,7 +546,7 @@ Partial Public Class mainform
             sqlcommand.ExecuteNonQuery()
             MsgBox(sMeldung)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         connection.Close()
     End Sub

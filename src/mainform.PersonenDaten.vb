@@ -14,20 +14,20 @@ Partial Public Class mainform
         ''' Arguments map to the fields by position. Six share String and seven share Integer, so
         ''' swapped arguments still compile.
         ''' </summary>
-        Public Sub New(vn As String, nn As String, vv As String, bl As String, bb As String, aa As String, tt As Integer, tw As Integer, ee As Integer, zz As Integer, bz As Integer, gg As Integer, ak As Integer)
-            Vorname = vn
-            Nachname = nn
-            Verein = vv
-            Bundesland = bl
-            Bogenklasse = bb
-            Altersklasse = aa
-            Total = tt
-            Twenty = tw
-            Eighteen = ee
-            Lizenz = zz
-            Bezahlt = bz
-            Gast = gg
-            Aktiv = ak
+        Public Sub New(vorname As String, nachname As String, verein As String, bundesland As String, bogenklasse As String, altersklasse As String, total As Integer, twenty As Integer, eighteen As Integer, lizenz As Integer, bezahlt As Integer, gast As Integer, aktiv As Integer)
+            Me.Vorname = vorname
+            Me.Nachname = nachname
+            Me.Verein = verein
+            Me.Bundesland = bundesland
+            Me.Bogenklasse = bogenklasse
+            Me.Altersklasse = altersklasse
+            Me.Total = total
+            Me.Twenty = twenty
+            Me.Eighteen = eighteen
+            Me.Lizenz = lizenz
+            Me.Bezahlt = bezahlt
+            Me.Gast = gast
+            Me.Aktiv = aktiv
         End Sub
         Public Overrides Function ToString() As String
             ' Lists all thirteen fields in declaration order, separated by ", ". A comma inside a

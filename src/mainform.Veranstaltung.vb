@@ -50,7 +50,7 @@ Partial Public Class mainform
                     sqlcommand.ExecuteNonQuery()
                     MsgBox("Löschvorgang erfolgreich.")
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
                 End Try
             End If
         End If
@@ -106,7 +106,7 @@ Partial Public Class mainform
                     sqlcommand.ExecuteNonQuery()
                     MsgBox("Löschvorgang erfolgreich.")
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
                 End Try
             End If
         End If
@@ -156,7 +156,7 @@ Partial Public Class mainform
                     sqlcommand.ExecuteNonQuery()
                     MsgBox("Löschvorgang erfolgreich.")
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
                 End Try
             End If
         End If
@@ -199,7 +199,7 @@ Partial Public Class mainform
                 sqlcommand.ExecuteNonQuery()
                 MsgBox("Land erfolgreich angelegt.")
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
         End If
         connection.Close()
@@ -231,7 +231,7 @@ Partial Public Class mainform
                 sqlcommand.ExecuteNonQuery()
                 MsgBox("Bogenklasse erfolgreich angelegt.")
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
         End If
         connection.Close()
@@ -262,7 +262,7 @@ Partial Public Class mainform
                 sqlcommand.ExecuteNonQuery()
                 MsgBox("Altersklasse erfolgreich angelegt.")
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
         End If
         connection.Close()
@@ -497,7 +497,7 @@ Partial Public Class mainform
                 ' Only a successful update restarts; the new instance shows what is stored.
                 Application.Restart()
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
         End If
         connection.Close()

@@ -24,7 +24,7 @@ Public Class wizard
             command.CommandText = sql
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
         conn.Close()
@@ -50,7 +50,7 @@ Public Class wizard
             command.CommandText = sql
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
         conn.Close()
@@ -142,7 +142,7 @@ Public Class wizard
     Private Sub btn_settingssave_Click(sender As Object, e As EventArgs) Handles btn_settingssave.Click
         If settings_profilname.Text = "" Then
             lbl_profilename.ForeColor = Color.Red
-            error_message.Text = "Der Profilname darf nicht leer sein." & Chr(13) & Chr(10) & "(Standard Profil1)"
+            error_message.Text = "Der Profilname darf nicht leer sein." & vbCrLf & "(Standard Profil1)"
             error_message.Visible = True
 
             lbl_ping.ForeColor = Color.Black
@@ -151,7 +151,7 @@ Public Class wizard
             lbl_adminpw.ForeColor = Color.Black
         ElseIf settings_ping.Text = "" Then
             lbl_ping.ForeColor = Color.Red
-            error_message.Text = "Der PING Text darf nicht leer sein." & Chr(13) & Chr(10) & "(Standard 150)"
+            error_message.Text = "Der PING Text darf nicht leer sein." & vbCrLf & "(Standard 150)"
             error_message.Visible = True
 
             lbl_profilename.ForeColor = Color.Black
@@ -160,7 +160,7 @@ Public Class wizard
             lbl_adminpw.ForeColor = Color.Black
         ElseIf settings_updateurl.Text = "" Then
             lbl_updateurl.ForeColor = Color.Red
-            error_message.Text = "Die Update URL darf nicht leer sein." & Chr(13) & Chr(10) & "(Standard http://www.updatehost.example/3dskillboard/updates/)"
+            error_message.Text = "Die Update URL darf nicht leer sein." & vbCrLf & "(Standard http://www.updatehost.example/3dskillboard/updates/)"
             error_message.Visible = True
 
             lbl_profilename.ForeColor = Color.Black
@@ -169,7 +169,7 @@ Public Class wizard
             lbl_adminpw.ForeColor = Color.Black
         ElseIf settings_updatefileformat.Text = "" Then
             lbl_updatefileformat.ForeColor = Color.Red
-            error_message.Text = "Das Update Fileformat darf nicht leer sein." & Chr(13) & Chr(10) & "(Standard .exe)"
+            error_message.Text = "Das Update Fileformat darf nicht leer sein." & vbCrLf & "(Standard .exe)"
             error_message.Visible = True
 
             lbl_profilename.ForeColor = Color.Black
@@ -273,17 +273,17 @@ Public Class wizard
             command = conn.CreateCommand
             command.CommandText = "INSERT INTO allgemein (id, profil_name, fullscreen, auto_update, ping, updateurl, updatefileformat, debug_mode, active, admin_pw, modify_date) VALUES (NULL, @profilname, @fullscreen, @autoupdate, @ping, @updateurl, @updatefl, @debugmode, '1', @adminpw, @moddate)"
             command.Parameters.AddWithValue("@profilname", profilname)
-            command.Parameters.AddWithValue("@fullscreen", CStr(fullscreen))
-            command.Parameters.AddWithValue("@autoupdate", CStr(autoupdate))
+            command.Parameters.AddWithValue("@fullscreen", fullscreen)
+            command.Parameters.AddWithValue("@autoupdate", autoupdate)
             command.Parameters.AddWithValue("@ping", ping)
             command.Parameters.AddWithValue("@updateurl", updateurl)
             command.Parameters.AddWithValue("@updatefl", updatefl)
-            command.Parameters.AddWithValue("@debugmode", CStr(debugmode))
+            command.Parameters.AddWithValue("@debugmode", debugmode)
             command.Parameters.AddWithValue("@adminpw", adminpw)
             command.Parameters.AddWithValue("@moddate", moddate)
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
         conn.Close()
@@ -325,7 +325,7 @@ Public Class wizard
             command.Parameters.AddWithValue("@moddate", moddate)
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
         conn.Close()
@@ -346,7 +346,7 @@ Public Class wizard
             command.Parameters.AddWithValue("@moddate", moddate)
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
 
@@ -356,7 +356,7 @@ Public Class wizard
             command.Parameters.AddWithValue("@moddate", moddate)
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
 
@@ -366,7 +366,7 @@ Public Class wizard
             command.Parameters.AddWithValue("@moddate", moddate)
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
 
@@ -376,7 +376,7 @@ Public Class wizard
             command.Parameters.AddWithValue("@moddate", moddate)
             command.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         command.Dispose()
         conn.Close()
