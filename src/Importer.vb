@@ -62,7 +62,6 @@ Public Class importer
         ' warns without blocking the import.
         Dim processor_architecture As String = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Environment", False).GetValue("PROCESSOR_ARCHITECTURE")
 
-
         Select Case processor_architecture
             Case "AMD64"
                 Exit Select
